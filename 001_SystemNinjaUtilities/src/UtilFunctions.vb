@@ -209,6 +209,7 @@ Public Class UtilFunctions
                 Next
                 iBytesRead = FS.Read(iBuffer, 0, lBufferSize)
             Loop
+            FS.Close()
             Return Hex(Not (lDWCRC))
         Catch ex As Exception
             Return ""

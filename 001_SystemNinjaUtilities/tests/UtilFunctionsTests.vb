@@ -43,9 +43,13 @@ Public Class UtilFunctionsTests
     End Sub
 
     <Fact>
-    Public Sub Crc32ReadsPastOneBufferAndGivesEmptyForMissingFile()
+    Public Sub Crc32ReadsPastOneBufferClosesTheFileAndGivesEmptyForMissingFile()
         Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes(String.Concat(Enumerable.Repeat("123456789", 1000)))
-        Assert.Equal("407589CF", util.GetCRC32(WriteFile("long.txt", bytes)))
+        Dim file As String = WriteFile("long.txt", bytes)
+        Assert.Equal("407589CF", util.GetCRC32(file))
+        Assert.False(util.FileInUse(file))
+        util.DeleteIfPermitted(file)
+        Assert.False(System.IO.File.Exists(file))
         Assert.Equal("", util.GetCRC32(Path.Combine(dir, "missing.txt")))
     End Sub
 
