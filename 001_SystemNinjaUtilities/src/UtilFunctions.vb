@@ -21,7 +21,7 @@ Public Class UtilFunctions
     ''' <param name="dwReserved"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Declare Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Long, ByVal dwReserved As Long) As Boolean
+    Private Declare Function InternetCheckConnection Lib "wininet.dll" Alias "InternetCheckConnectionA" (ByVal lpszUrl As String, ByVal dwFlags As Integer, ByVal dwReserved As Integer) As Boolean
     ''' <summary>
     ''' Extracts an icon from a file.
     ''' </summary>
@@ -58,7 +58,7 @@ Public Class UtilFunctions
             AES.Key = hash
             AES.Mode = CipherMode.ECB
             Dim DESEncrypter As ICryptoTransform = AES.CreateEncryptor
-            Dim Buffer As Byte() = System.Text.ASCIIEncoding.ASCII.GetBytes(input)
+            Dim Buffer As Byte() = System.Text.Encoding.UTF8.GetBytes(input)
             encrypted = Convert.ToBase64String(DESEncrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
 
             result = encrypted
@@ -90,7 +90,7 @@ Public Class UtilFunctions
             AES.Mode = CipherMode.ECB
             Dim DESDecrypter As ICryptoTransform = AES.CreateDecryptor
             Dim Buffer As Byte() = Convert.FromBase64String(input)
-            decrypted = System.Text.ASCIIEncoding.ASCII.GetString(DESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+            decrypted = System.Text.Encoding.UTF8.GetString(DESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
             result = decrypted
             Return result
         Catch ex As Exception
@@ -123,7 +123,7 @@ Public Class UtilFunctions
     Public Function GetSHA1(strToHash As String) As String
         Dim sha1Obj As New System.Security.Cryptography.SHA1CryptoServiceProvider
         Dim bytesToHash() As Byte
-        bytesToHash = System.Text.Encoding.ASCII.GetBytes(strToHash)
+        bytesToHash = System.Text.Encoding.UTF8.GetBytes(strToHash)
         bytesToHash = sha1Obj.ComputeHash(bytesToHash)
         Dim strResult As String = ""
         For Each b As Byte In bytesToHash
@@ -142,7 +142,7 @@ Public Class UtilFunctions
         Dim SHA256 As New SHA256Managed()
         Dim byteSourceText() As Byte
         Dim byteHash() As Byte
-        Dim byteSourceText1 As New ASCIIEncoding()
+        Dim byteSourceText1 As New UTF8Encoding()
         byteSourceText = byteSourceText1.GetBytes(Txt)
         byteHash = SHA256.ComputeHash(byteSourceText)
         Dim result As New StringBuilder(byteHash.Length * 2)
@@ -304,25 +304,25 @@ Public Class UtilFunctions
                 If key.StartsWith("HKLM\") Then
                     MasterKey = "HKLM"
                     strKey = key.Replace("HKLM\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                 End If
                 If key.StartsWith("HKCR\") Then
                     MasterKey = "HKCR"
                     strKey = key.Replace("HKCR\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                 End If
                 If key.StartsWith("HKCU\") Then
                     MasterKey = "HKCU"
                     strKey = key.Replace("HKCU\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                 End If
                 If key.StartsWith("HKUS\") Then
                     MasterKey = "HKUS"
                     strKey = key.Replace("HKUS\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                 End If
                 Dim rk As RegistryKey = Registry.LocalMachine.OpenSubKey("NULL", True)
@@ -364,28 +364,28 @@ Public Class UtilFunctions
                 If key.StartsWith("HKLM\") Then
                     MasterKey = "HKLM"
                     strKey = key.Replace("HKLM\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                     strKey = strKey.Trim("|")
                 End If
                 If key.StartsWith("HKCR\") Then
                     MasterKey = "HKCR"
                     strKey = key.Replace("HKCR\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                     strKey = strKey.Trim("|")
                 End If
                 If key.StartsWith("HKCU\") Then
                     MasterKey = "HKCU"
                     strKey = key.Replace("HKCU\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                     strKey = strKey.Trim("|")
                 End If
                 If key.StartsWith("HKUS\") Then
                     MasterKey = "HKUS"
                     strKey = key.Replace("HKUS\", "")
-                    strKey = strKey.Replace(KeyName, "")
+                    strKey = strKey.Remove(strKey.Length - KeyName.Length)
                     strKey = strKey.Trim("\")
                     strKey = strKey.Trim("|")
                 End If
@@ -471,6 +471,7 @@ Public Class UtilFunctions
                 End If
                 Return True
             Else
+                rk.Close()
                 Return True
             End If
         Catch ex As Exception
@@ -714,7 +715,7 @@ Public Class UtilFunctions
                 Try
                     pr.Kill()
                 Catch ex As Exception
-                    Exit Sub
+                    Continue For
                 End Try
             Next
         Else
@@ -723,7 +724,7 @@ Public Class UtilFunctions
                 Try
                     pr.Kill()
                 Catch ex As Exception
-                    Exit For
+                    Continue For
                 End Try
             Next
         End If

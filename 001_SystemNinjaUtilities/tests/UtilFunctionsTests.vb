@@ -29,6 +29,7 @@ Public Class UtilFunctionsTests
         Dim encrypted As String = util.AES_Encrypt("attack at dawn", "pass")
         Assert.NotEqual("attack at dawn", encrypted)
         Assert.Equal("attack at dawn", util.AES_Decrypt(encrypted, "pass"))
+        Assert.Equal("crème brûlée", util.AES_Decrypt(util.AES_Encrypt("crème brûlée", "pass"), "pass"))
         Assert.Equal("not base64!", util.AES_Decrypt("not base64!", "pass"))
     End Sub
 
@@ -56,12 +57,19 @@ Public Class UtilFunctionsTests
     <Fact>
     Public Sub RegistryKeysAndValuesAreFoundAndDeleted()
         Registry.CurrentUser.CreateSubKey(regPath & "\Child").SetValue("Setting", "on")
+        Registry.CurrentUser.CreateSubKey(regPath & "\Child\Child").SetValue("Child", "on")
         Dim child As String = "HKCU\" & regPath & "\Child"
         Assert.True(util.RegKeyExists(child))
         Assert.True(util.RegKeyExists(child & "|Setting"))
         Assert.False(util.RegKeyExists(child & "|Other"))
         util.delete_value(child & "|Setting")
         Assert.False(util.RegKeyExists(child & "|Setting"))
+        Assert.True(util.RegKeyExists(child))
+        ' A name that also stands in the parent path is taken off the end only.
+        util.delete_value(child & "\Child|Child")
+        Assert.False(util.RegKeyExists(child & "\Child|Child"))
+        util.delete_key(child & "\Child")
+        Assert.False(util.RegKeyExists(child & "\Child"))
         Assert.True(util.RegKeyExists(child))
         util.delete_key(child)
         Assert.False(util.RegKeyExists(child))
