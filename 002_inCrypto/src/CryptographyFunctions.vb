@@ -19,7 +19,7 @@ Module CryptographyFunctions
 			AES.Mode = System.Security.Cryptography.CipherMode.ECB    ' mode of cipher
 
 			' Convert the input string into an array of bytes.
-			Dim sInput() As Byte = System.Text.ASCIIEncoding.ASCII.GetBytes(input)
+			Dim sInput() As Byte = System.Text.Encoding.UTF8.GetBytes(input)
 
 			' The first step is to create the object needed for encryption.  We need an 'encryptor'
 			'that can transform our plain text into cipher text.  (Basically, it's a cipher text generator.)
@@ -58,7 +58,7 @@ Module CryptographyFunctions
 			' next, we create the decryptor 
 			Dim decryptor As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor()
 
-			decrypted = System.Text.Encoding.ASCII.GetString(decryptor.TransformFinalBlock(input_bytes, 0, input_bytes.Length))
+			decrypted = System.Text.Encoding.UTF8.GetString(decryptor.TransformFinalBlock(input_bytes, 0, input_bytes.Length))
 			Return (decrypted)
 		Catch
 			MessageBox.Show("You entered an incorrect decryption key. Please try again.")

@@ -14,8 +14,8 @@ Public Class UI
                 Dim str As String = dialog.FileName
                 Me.txtFilePath.Text = str
                 Me.txtMD5.Text = util.GetMD5(str)
-                Me.txtShA1.Text = util.GetSHA1(str)
-                Me.txtSHA256.Text = util.GetSHA256(str)
+                Me.txtShA1.Text = util.ByteArrayToString(New Security.Cryptography.SHA1CryptoServiceProvider().ComputeHash(IO.File.ReadAllBytes(str)))
+                Me.txtSHA256.Text = util.ByteArrayToString(New Security.Cryptography.SHA256Managed().ComputeHash(IO.File.ReadAllBytes(str))).ToUpper
                 Me.txtCRC32.Text = util.GetCRC32(str)
             End If
             MyBase.Cursor = Cursors.Default
@@ -59,16 +59,18 @@ Public Class UI
     Friend AESKEY As String
     Private Sub encodeAES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles encodeAES.Click
         ' ShowDialog blocks until the key dialog closes, so AESKEY is read only afterwards. AESKEY
-        ' is Friend, so code outside this class can set it. Encryption runs whatever way the
-        ' dialog was closed.
-        EnterKey.ShowDialog()
-        txtAES.Text = CryptographyFunctions.AES_Encrypt(txtAES.Text, AESKEY)
+        ' is Friend, so code outside this class can set it. Encryption runs only when the key is
+        ' confirmed with OK.
+        If (EnterKey.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
+            txtAES.Text = CryptographyFunctions.AES_Encrypt(txtAES.Text, AESKEY)
+        End If
     End Sub
 
     Private Sub decodeAES_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles decodeAES.Click
-        ' As with encryption, the key is read only after the modal dialog returns.
-        EnterKey.ShowDialog()
-        txtAES.Text = CryptographyFunctions.AES_Decrypt(txtAES.Text, AESKEY)
+        ' As with encryption, the key is read only after the modal dialog returns with OK.
+        If (EnterKey.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
+            txtAES.Text = CryptographyFunctions.AES_Decrypt(txtAES.Text, AESKEY)
+        End If
     End Sub
 
     Private Sub txtBase64Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBase64Export.Click

@@ -85,8 +85,8 @@ Public Class UITests
         ui.btnLoadFile.PerformClick()
         Assert.Equal(file, ui.txtFilePath.Text)
         Assert.Equal("25f9e794323b453885f5181f1b624d0b", ui.txtMD5.Text)
-        Assert.Equal(New System.Ninja.Utilities.UtilFunctions().GetSHA1(file), ui.txtShA1.Text)
-        Assert.Equal(New System.Ninja.Utilities.UtilFunctions().GetSHA256(file), ui.txtSHA256.Text)
+        Assert.Equal("f7c3bc1d808e04732adf679965ccc34ca7ae3441", ui.txtShA1.Text)
+        Assert.Equal("15E2B0D3C33891EBB0F1EF609EC419420C20E320CE94C65FBC8C3312448EB225", ui.txtSHA256.Text)
         Assert.Equal("CBF43926", ui.txtCRC32.Text)
         Answer(CloseDialog)
         ui.btnLoadFile.PerformClick()
@@ -109,19 +109,23 @@ Public Class UITests
     End Sub
 
     <Fact>
-    Public Sub AesEncryptsWithTheEnteredKeyAndRejectsAWrongOne()
+    Public Sub AesEncryptsWithTheEnteredKeyOnlyOnOKAndRejectsAWrongOne()
         ClickTab("AES Encrpytion")
-        ui.txtAES.Text = "secret text"
+        ui.txtAES.Text = "secret crème brûlée"
         Answer("key one")
         ui.encodeAES.PerformClick()
-        Dim encrypted As String = CryptographyFunctions.AES_Encrypt("secret text", "key one")
+        Dim encrypted As String = CryptographyFunctions.AES_Encrypt("secret crème brûlée", "key one")
+        Assert.Equal(encrypted, ui.txtAES.Text)
+        Answer(CloseDialog)
+        ui.decodeAES.PerformClick()
         Assert.Equal(encrypted, ui.txtAES.Text)
         Answer("key one")
         ui.decodeAES.PerformClick()
-        Assert.Equal("secret text", ui.txtAES.Text)
+        Assert.Equal("secret crème brûlée", ui.txtAES.Text)
         Answer(CloseDialog)
         ui.encodeAES.PerformClick()
-        Assert.Equal(encrypted, ui.txtAES.Text)
+        Assert.Equal("secret crème brûlée", ui.txtAES.Text)
+        ui.txtAES.Text = encrypted
         Answer("wrong key", CloseDialog)
         ui.decodeAES.PerformClick()
         Assert.Equal({"You entered an incorrect decryption key. Please try again."}, messages)
