@@ -14,8 +14,9 @@ Public Class UI
                 Dim str As String = dialog.FileName
                 Me.txtFilePath.Text = str
                 Me.txtMD5.Text = util.GetMD5(str)
-                Me.txtShA1.Text = util.ByteArrayToString(New Security.Cryptography.SHA1CryptoServiceProvider().ComputeHash(IO.File.ReadAllBytes(str)))
-                Me.txtSHA256.Text = util.ByteArrayToString(New Security.Cryptography.SHA256Managed().ComputeHash(IO.File.ReadAllBytes(str))).ToUpper
+                Dim bytes As Byte() = IO.File.ReadAllBytes(str)
+                Me.txtShA1.Text = util.ByteArrayToString(New Security.Cryptography.SHA1CryptoServiceProvider().ComputeHash(bytes))
+                Me.txtSHA256.Text = util.ByteArrayToString(New Security.Cryptography.SHA256Managed().ComputeHash(bytes)).ToUpper
                 Me.txtCRC32.Text = util.GetCRC32(str)
             End If
             MyBase.Cursor = Cursors.Default
