@@ -47,25 +47,19 @@ Public Class UtilFunctions
     Public Function AES_Encrypt(ByVal input As String, ByVal pass As String) As String
         Dim AES As New RijndaelManaged
         Dim Hash_AES As New MD5CryptoServiceProvider
-        Dim encrypted As String = ""
-        Dim result As String
 
         Try
-            Dim hash(31) As Byte
-            Dim temp() As Byte = Hash_AES.ComputeHash(System.Text.ASCIIEncoding.ASCII.GetBytes(pass))
-            Array.Copy(temp, 0, hash, 0, 16)
-            Array.Copy(temp, 0, hash, 15, 16)
-            AES.Key = hash
+            Dim fullKey(31) As Byte
+            Dim keybytes() As Byte = Hash_AES.ComputeHash(System.Text.ASCIIEncoding.ASCII.GetBytes(pass))
+            Array.Copy(keybytes, 0, fullKey, 0, 16)
+            Array.Copy(keybytes, 0, fullKey, 15, 16)
+            AES.Key = fullKey
             AES.Mode = CipherMode.ECB
-            Dim DESEncrypter As ICryptoTransform = AES.CreateEncryptor
+            Dim encryptor As ICryptoTransform = AES.CreateEncryptor
             Dim Buffer As Byte() = System.Text.Encoding.UTF8.GetBytes(input)
-            encrypted = Convert.ToBase64String(DESEncrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
-
-            result = encrypted
-            Return result
+            Return Convert.ToBase64String(encryptor.TransformFinalBlock(Buffer, 0, Buffer.Length))
         Catch ex As Exception
-            result = input
-            Return result
+            Return input
         End Try
     End Function
     ''' <summary>
@@ -78,24 +72,19 @@ Public Class UtilFunctions
     Public Function AES_Decrypt(ByVal input As String, ByVal pass As String) As String
         Dim AES As New RijndaelManaged
         Dim Hash_AES As New MD5CryptoServiceProvider
-        Dim decrypted As String = ""
-        Dim result As String
 
         Try
-            Dim hash(31) As Byte
-            Dim temp() As Byte = Hash_AES.ComputeHash(System.Text.ASCIIEncoding.ASCII.GetBytes(pass))
-            Array.Copy(temp, 0, hash, 0, 16)
-            Array.Copy(temp, 0, hash, 15, 16)
-            AES.Key = hash
+            Dim fullKey(31) As Byte
+            Dim keybytes() As Byte = Hash_AES.ComputeHash(System.Text.ASCIIEncoding.ASCII.GetBytes(pass))
+            Array.Copy(keybytes, 0, fullKey, 0, 16)
+            Array.Copy(keybytes, 0, fullKey, 15, 16)
+            AES.Key = fullKey
             AES.Mode = CipherMode.ECB
-            Dim DESDecrypter As ICryptoTransform = AES.CreateDecryptor
+            Dim decryptor As ICryptoTransform = AES.CreateDecryptor
             Dim Buffer As Byte() = Convert.FromBase64String(input)
-            decrypted = System.Text.Encoding.UTF8.GetString(DESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
-            result = decrypted
-            Return result
+            Return System.Text.Encoding.UTF8.GetString(decryptor.TransformFinalBlock(Buffer, 0, Buffer.Length))
         Catch ex As Exception
-            result = input
-            Return result
+            Return input
         End Try
     End Function
 
@@ -142,8 +131,8 @@ Public Class UtilFunctions
         Dim SHA256 As New SHA256Managed()
         Dim byteSourceText() As Byte
         Dim byteHash() As Byte
-        Dim byteSourceText1 As New UTF8Encoding()
-        byteSourceText = byteSourceText1.GetBytes(Txt)
+        Dim utf8 As New UTF8Encoding()
+        byteSourceText = utf8.GetBytes(Txt)
         byteHash = SHA256.ComputeHash(byteSourceText)
         Dim result As New StringBuilder(byteHash.Length * 2)
         For I As Integer = 0 To byteHash.Length - 1
@@ -429,7 +418,7 @@ Public Class UtilFunctions
                 key = key.TrimEnd("\")
             End If
             k = key
-            Dim hive As Object
+            Dim value As Object
             Dim rk As RegistryKey
             If key.StartsWith("HKLM\") = True Then
                 key = key.Replace("HKLM\", "")
@@ -462,11 +451,11 @@ Public Class UtilFunctions
                     k = k.Replace("HKCC\", "HKEY_CURRENT_CONFIG\")
                 End If
                 Dim realvaluename As String
-                Dim lastindex As String = k.LastIndexOf("\")
+                Dim lastindex As Integer = k.LastIndexOf("\")
                 realvaluename = k.Remove(0, lastindex + 1)
                 k = k.Remove(lastindex)
-                hive = Registry.GetValue(k, realvaluename, Nothing)
-                If hive Is Nothing = True Then
+                value = Registry.GetValue(k, realvaluename, Nothing)
+                If value Is Nothing = True Then
                     Return False
                 End If
                 Return True
@@ -497,8 +486,7 @@ Public Class UtilFunctions
     ''' <remarks></remarks>
     Public Function GetSize(ByVal filename As String) As Double
         Dim fInfo As New FileInfo(filename)
-        Dim num As Double = fInfo.Length
-        Return num
+        Return fInfo.Length
     End Function
 
     ''' <summary>
@@ -509,8 +497,7 @@ Public Class UtilFunctions
     ''' <remarks></remarks>
     Public Function GetSizeKB(ByVal filename As String) As Long
         Dim fInfo As New FileInfo(filename)
-        Dim num As Double = CDbl(fInfo.Length / 1024)
-        Return num
+        Return fInfo.Length / 1024
     End Function
     ''' <summary>
     ''' Returns the size of a file in megabytes.
@@ -520,8 +507,7 @@ Public Class UtilFunctions
     ''' <remarks></remarks>
     Public Function GetSizeMB(ByVal filename As String) As Double
         Dim fInfo As New FileInfo(filename)
-        Dim num As Double = CDbl(fInfo.Length / 1024 / 1024)
-        Return num
+        Return fInfo.Length / 1024 / 1024
     End Function
     ''' <summary>
     ''' Returns the size of a file in gigabytes.
@@ -531,8 +517,7 @@ Public Class UtilFunctions
     ''' <remarks></remarks>
     Public Function GetSizeGB(ByVal filename As String) As Double
         Dim fInfo As New FileInfo(filename)
-        Dim num As Double = CDbl(fInfo.Length / 1024 / 1024 / 1024)
-        Return num
+        Return fInfo.Length / 1024 / 1024 / 1024
     End Function
 
 
@@ -622,7 +607,7 @@ Public Class UtilFunctions
         Catch ex As Exception
 
         End Try
-        Return CDbl(total_size) * 1
+        Return CDbl(total_size)
     End Function
 
     ''' <summary>
@@ -646,19 +631,19 @@ Public Class UtilFunctions
     ''' <remarks></remarks>
     Public Function FileCount(ByVal dirpath As String, ByVal recurse As Boolean) As Long
         Try
-            Dim total_size As String = CStr(0)
+            Dim count As Long = 0
             Dim fils As String
             If recurse = True Then
                 For Each fils In My.Computer.FileSystem.GetFiles(dirpath, FileIO.SearchOption.SearchAllSubDirectories)
-                    total_size = CStr(CDbl(total_size) + 1)
+                    count += 1
                 Next
             Else
                 For Each fils In My.Computer.FileSystem.GetFiles(dirpath, FileIO.SearchOption.SearchTopLevelOnly)
-                    total_size = CStr(CDbl(total_size) + 1)
+                    count += 1
                 Next
 
             End If
-            Return total_size
+            Return count
         Catch ex As Exception
             Return 0
         End Try
@@ -673,19 +658,18 @@ Public Class UtilFunctions
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function FolderCount(ByVal dirpath As String, ByVal recurse As Boolean) As Long
-        Dim total_size As String = CStr(0)
-        Dim fils As String
+        Dim count As Long = 0
         Dim direc As String
         If recurse = True Then
-            For Each fils In My.Computer.FileSystem.GetDirectories(dirpath, FileIO.SearchOption.SearchAllSubDirectories)
-                total_size = CStr(CDbl(total_size) + 1)
+            For Each direc In My.Computer.FileSystem.GetDirectories(dirpath, FileIO.SearchOption.SearchAllSubDirectories)
+                count += 1
             Next
         Else
             For Each direc In My.Computer.FileSystem.GetDirectories(dirpath, FileIO.SearchOption.SearchTopLevelOnly)
-                total_size = CStr(CDbl(total_size) + 1)
+                count += 1
             Next
         End If
-        Return total_size
+        Return count
     End Function
 
     ''' <summary>
@@ -710,8 +694,8 @@ Public Class UtilFunctions
     ''' <remarks></remarks>
     Public Sub EndProcess(ByVal processname As String)
         If processname.EndsWith(".exe") = False Then
-            Dim processList1() As Process = Process.GetProcessesByName(processname)
-            For Each pr As Process In processList1
+            Dim processList() As Process = Process.GetProcessesByName(processname)
+            For Each pr As Process In processList
                 Try
                     pr.Kill()
                 Catch ex As Exception
@@ -719,8 +703,8 @@ Public Class UtilFunctions
                 End Try
             Next
         Else
-            Dim processlist1() As Process = Process.GetProcessesByName(processname.Remove(processname.Length - 4))
-            For Each pr As Process In processlist1
+            Dim processList() As Process = Process.GetProcessesByName(processname.Remove(processname.Length - 4))
+            For Each pr As Process In processList
                 Try
                     pr.Kill()
                 Catch ex As Exception
