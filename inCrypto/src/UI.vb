@@ -2,25 +2,23 @@ Public Class UI
     Dim util As New System.Ninja.Utilities.UtilFunctions()
 #Region "Hash generation"
     Private Sub btnLoadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFile.Click
-        If True Then
-            ' The wait cursor stays on while the dialog is open and the four hashes are computed.
-            MyBase.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim dialog As New OpenFileDialog()
-            dialog.Filter = "All Files| *.*"
-            dialog.InitialDirectory = True
-            ' Hashes are computed only on OK. A cancel leaves the path and the previous checksums
-            ' shown.
-            If (dialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
-                Dim str As String = dialog.FileName
-                Me.txtFilePath.Text = str
-                Me.txtMD5.Text = util.GetMD5(str)
-                Dim bytes As Byte() = IO.File.ReadAllBytes(str)
-                Me.txtShA1.Text = util.ByteArrayToString(New Security.Cryptography.SHA1CryptoServiceProvider().ComputeHash(bytes))
-                Me.txtSHA256.Text = util.ByteArrayToString(New Security.Cryptography.SHA256Managed().ComputeHash(bytes)).ToUpper
-                Me.txtCRC32.Text = util.GetCRC32(str)
-            End If
-            MyBase.Cursor = Cursors.Default
+        ' The wait cursor stays on while the dialog is open and the four hashes are computed.
+        MyBase.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        Dim dialog As New OpenFileDialog()
+        dialog.Filter = "All Files| *.*"
+        dialog.InitialDirectory = True
+        ' Hashes are computed only on OK. A cancel leaves the path and the previous checksums
+        ' shown.
+        If (dialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
+            Dim filePath As String = dialog.FileName
+            Me.txtFilePath.Text = filePath
+            Me.txtMD5.Text = util.GetMD5(filePath)
+            Dim bytes As Byte() = IO.File.ReadAllBytes(filePath)
+            Me.txtShA1.Text = util.ByteArrayToString(New Security.Cryptography.SHA1CryptoServiceProvider().ComputeHash(bytes))
+            Me.txtSHA256.Text = util.ByteArrayToString(New Security.Cryptography.SHA256Managed().ComputeHash(bytes)).ToUpper
+            Me.txtCRC32.Text = util.GetCRC32(filePath)
         End If
+        MyBase.Cursor = Cursors.Default
     End Sub
 #End Region
 #Region "Base64 Encoding"
